@@ -537,6 +537,7 @@ protected override void Dispose( bool disposing )
 			this.cmdGetProgress.TabIndex = 3;
 			this.cmdGetProgress.Text = "Get Progress\r\n";
 			this.cmdGetProgress.UseVisualStyleBackColor = true;
+			this.cmdGetProgress.Click += new System.EventHandler(this.cmdGetProgress_Click);
 			// 
 			// cmdGetPortName
 			// 
@@ -1473,7 +1474,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(Result));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(Result));
             }
         }
 
@@ -1611,7 +1612,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1632,7 +1633,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1653,7 +1654,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1674,7 +1675,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1695,7 +1696,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1716,7 +1717,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1737,7 +1738,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -1806,7 +1807,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(Result));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(Result));
             }
         }
 
@@ -1881,7 +1882,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(FunctionResult));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(FunctionResult));
             }
         }
 
@@ -2260,7 +2261,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(ReturnValue));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(ReturnValue));
             }
 
         }
@@ -2297,7 +2298,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(ReturnValue));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(ReturnValue));
             }
         }
 
@@ -2333,7 +2334,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(ReturnValue));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(ReturnValue));
             }
         }
 
@@ -2371,7 +2372,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(ReturnValue));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(ReturnValue));
             }
         }
 
@@ -2453,7 +2454,7 @@ protected override void Dispose( bool disposing )
             }
             else
             {
-                MessageBox.Show(CSGetStatusOnlyLMmisc.MiscClass.GetReturnCodeString(Result));
+                MessageBox.Show(VBGetStatusOnlyLM.VBMisc.GetReturnCodeString(Result));
             }
         }
 

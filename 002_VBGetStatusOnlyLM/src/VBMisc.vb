@@ -2,7 +2,7 @@
 ''' Constants that mirror the printer library's return codes, modes and status values, plus a lookup
 ''' from return code to message.
 ''' </summary>
-Module VBMisc
+Public Module VBMisc
     ' Error Codes
     Public Const PA_ERR_OK As Short = 0 ' Success
     ''' <summary>
@@ -91,6 +91,12 @@ Module VBMisc
     ''' </summary>
     Public Const PA_STAT_LAST As Integer = 7
     Public Const PA_STAT_DOC_IN_PROGRESS As Integer = 8
+
+    ' Orientation modes
+    Public Const DMORIENT_PORTRAIT As Integer = 1
+    Public Const DMORIENT_LANDSCAPE As Integer = 2
+
+    Public Const ASCII_ZERO As Integer = Asc("0")
 
     ' RFID Reader status
     Public Const RFID_READER_NOT_DETERMINED As Integer = Asc("0")
