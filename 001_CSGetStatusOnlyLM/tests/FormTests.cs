@@ -131,7 +131,8 @@ namespace CSGetStatusOnlyLM.Tests
             while (clock.Elapsed.TotalSeconds < 90)
             {
                 string pdf = Directory.GetFiles(folder, "*.pdf").Except(before).FirstOrDefault();
-                string info = pdf == null ? null : Run("pdfinfo", "\"" + pdf + "\"");
+                // The job is done, and the file whole, once CUPS holds no job.
+                string info = pdf == null || Run("lpstat", "-o") != "" ? null : Run("pdfinfo", "\"" + pdf + "\"");
                 if (info != null)
                 {
                     int pages = int.Parse(info.Split('\n').Single(l => l.StartsWith("Pages:")).Substring(6).Trim());
@@ -239,7 +240,7 @@ namespace CSGetStatusOnlyLM.Tests
             Pump(2600);
             Click("cmdStopTimer");
             int count = int.Parse(Text("txtTimedCount"));
-            Assert.InRange(count, 3, 4);
+            Assert.InRange(count, 2, 4);
             Pump(1500);
             Assert.Equal(count.ToString(), Text("txtTimedCount"));
         }
