@@ -46,9 +46,8 @@ namespace namespace_PADLL_DOT_NET
             return 0;
         }
 
-        static string Text(byte[] data, int length)
+        static string UpToNul(string text)
         {
-            string text = Encoding.ASCII.GetString(data, 0, Math.Min(length, data.Length));
             int nul = text.IndexOf('\0');
             return nul < 0 ? text : text.Substring(0, nul);
         }
@@ -156,7 +155,7 @@ namespace namespace_PADLL_DOT_NET
 
         public static int paParseStatus(byte[] data, int length, ref ParseStatus status)
         {
-            string[] fields = Text(data, length).Split(',');
+            string[] fields = UpToNul(Encoding.ASCII.GetString(data, 0, Math.Min(length, data.Length))).Split(',');
             long bits = 0;
             if (fields.Length != 7 || fields[2] != ""
                 && !long.TryParse(fields[2], NumberStyles.HexNumber, CultureInfo.InvariantCulture, out bits))
@@ -317,8 +316,7 @@ namespace namespace_PADLL_DOT_NET
         /// <summary>Parses state,max,current,passfail,note, up to the first NUL.</summary>
         public static int paLMParseFlashProgress(string text, ref flashProgress progress)
         {
-            int nul = text.IndexOf('\0');
-            string[] fields = (nul < 0 ? text : text.Substring(0, nul)).Split(',');
+            string[] fields = UpToNul(text).Split(',');
             int state, max, current;
             if (fields.Length != 5 || !int.TryParse(fields[0], out state) || !int.TryParse(fields[1], out max)
                 || !int.TryParse(fields[2], out current))
