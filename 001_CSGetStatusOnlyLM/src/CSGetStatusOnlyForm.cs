@@ -1973,9 +1973,12 @@ protected override void Dispose( bool disposing )
 
             Clear_Fields();
 
-            // Convert.ToInt32 throws FormatException on empty or non-numeric input, and nothing
-            // here catches it.
-            int DummyInt = System.Convert.ToInt32(txtKeyValue.Text);
+            int DummyInt;
+            if (!int.TryParse(txtKeyValue.Text, out DummyInt))
+            {
+                txtAsciiStatus.Text = "Value to Set is not a number";
+                return;
+            }
             paUtils.paLMSetRegistryKey(cmbKeyList.Text, DummyInt, Version, 1024, BufferCount);
             txtAsciiStatus.Text = Version.ToString();
         }
@@ -1986,7 +1989,12 @@ protected override void Dispose( bool disposing )
 
             Clear_Fields();
 
-            int DummyInt = System.Convert.ToInt32(txtPrinterKeyValue.Text);
+            int DummyInt;
+            if (!int.TryParse(txtPrinterKeyValue.Text, out DummyInt))
+            {
+                txtAsciiStatus.Text = "Value to Set is not a number";
+                return;
+            }
             FunctionValue = paUtils.paSetPrinterKeyByName(cmbPrinterKeyList.Text, DummyInt);
             if (FunctionValue == 0)
                 txtAsciiStatus.Text = "Set Printer registry key success"; else txtAsciiStatus.Text = paFunctions.FormatReturnCode(FunctionValue);
@@ -2100,9 +2108,8 @@ protected override void Dispose( bool disposing )
             int ReponseLength = 0;
             txtReady.Text = "";
             // The reply is read as ASCII: characters 4 to 6 are a three-digit response length and
-            // character 7 must be a comma. A reply shorter than 8 characters makes Substring throw
-            // here, because nothing checks DataLength first.
-            if (int.TryParse(TempData.Substring(4, 3), out ReponseLength) && TempData.Substring(7, 1) == ",")
+            // character 7 must be a comma. A reply shorter than 8 characters is left undecoded.
+            if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ReponseLength) && TempData.Substring(7, 1) == ",")
             {
                 ReponseLength = int.Parse(TempData.Substring(4, 3));
                 // Only a one-character payload is decoded. The status digit sits at byte 8, right
@@ -2160,7 +2167,7 @@ protected override void Dispose( bool disposing )
             string TempData = System.Text.Encoding.ASCII.GetString(DisplayData, 0, DataLength);
             int ReponseLength = 0;
             txtReady.Text = "";
-            if (int.TryParse(TempData.Substring(4, 3), out ReponseLength) && TempData.Substring(7, 1) == ",")
+            if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ReponseLength) && TempData.Substring(7, 1) == ",")
             {
                 ReponseLength = int.Parse(TempData.Substring(4, 3));
                 if (ReponseLength == 1)
@@ -2493,8 +2500,9 @@ protected override void Dispose( bool disposing )
             {
                 // If this font family is not installed, GDI+ substitutes a default font rather
                 // than failing.
-                Font TextFont = new Font("Microsoft San Serif", 20);
-                args.Graphics.DrawString(TextToBePrinted, new Font(TextFont, FontStyle.Regular), Brushes.Black, 50, 50);
+                using (Font TextFont = new Font("Microsoft San Serif", 20))
+                using (Font RegularFont = new Font(TextFont, FontStyle.Regular))
+                    args.Graphics.DrawString(TextToBePrinted, RegularFont, Brushes.Black, 50, 50);
 
                 PageCount++;
                 // HasMorePages stays true until MaxPageCount pages have been drawn. For a quantity

@@ -361,6 +361,10 @@ namespace CSGetStatusOnlyLM.Tests
             Set("txtRFIDCustomRequest", "RFQ000");
             Click("cmdRFIDCustomRequest");
             Assert.Equal("RFID INVALID COMMAND", Text("txtReady"));
+            // A reply too short to hold a length and a comma is left undecoded.
+            typeof(CSGetStatusOnlyForm).GetMethod("DisplayRFIDStatus", BindingFlags.NonPublic | BindingFlags.Instance)
+                .Invoke(form, new object[] { new byte[1024], 0 });
+            Assert.Equal("", Text("txtReady"));
 
             Set("txtRFIDCustomRequest", "");
             Click("cmdRFIDCustomRequest");
