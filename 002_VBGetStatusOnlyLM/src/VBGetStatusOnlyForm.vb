@@ -603,6 +603,10 @@ Public Class VBGetStatusOnlyForm
     Private Sub cmdSetPrtRegistryKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetPrtRegistryKey.Click
         Clear_Fields()
         Dim test As Long
+        If Not IsNumeric(txtPrinterKeyValue.Text) Then
+            txtAsciiStatus.Text = "Value to Set is not a number"
+            Exit Sub
+        End If
         ' The combo boxes are editable, so the key name sent may be typed text or the "None
         ' Selected" placeholder. A return of 0 is success, and any other value is shown through
         ' FormatReturnCode.
@@ -620,6 +624,10 @@ Public Class VBGetStatusOnlyForm
 
         Clear_Fields()
 
+        If Not IsNumeric(txtKeyValue.Text) Then
+            txtAsciiStatus.Text = "Value to Set is not a number"
+            Exit Sub
+        End If
         'Dim key As String, value As Integer, pName outstring TCHAR*, int BufferLength, pcchMessageKey outint
         paLMSetRegistryKey(cmbKeyList.Text, txtKeyValue.Text, pMessageKey, 1024, pcchMessageKey)
         txtAsciiStatus.Text = pMessageKey.ToString

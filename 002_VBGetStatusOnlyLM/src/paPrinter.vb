@@ -36,9 +36,10 @@ Public Class paPrinter
     ' The PrintPageHandler method prints the next page.
     Private Sub PrintPageHandler(ByVal sender As Object, _
         ByVal args As System.Drawing.Printing.PrintPageEventArgs)
-        Dim printFont As Font = New Font("Microsoft San Serif", 20)
-        ' Draw the string that needs printing.
-        args.Graphics.DrawString(TextToBePrinted, New Font(printFont, FontStyle.Regular), Brushes.Black, 50, 50)
+        Using printFont As Font = New Font("Microsoft San Serif", 20), regularFont As New Font(printFont, FontStyle.Regular)
+            ' Draw the string that needs printing.
+            args.Graphics.DrawString(TextToBePrinted, regularFont, Brushes.Black, 50, 50)
+        End Using
 
         ' Count the page that was printed.
         PageCount += 1

@@ -255,6 +255,10 @@ Public Class FormTests
         SetText("cmbPrinterKeyList", "BadValue")
         Click("cmdSetPrtRegistryKey")
         Assert.Equal("Unknown key", Text("txtAsciiStatus"))
+
+        SetText("txtKeyValue", "")
+        Click("cmdSetRegistryKey")
+        Assert.Equal("Value to Set is not a number", Text("txtAsciiStatus"))
     End Sub
 
     <Fact>
