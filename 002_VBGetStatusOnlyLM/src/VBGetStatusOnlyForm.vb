@@ -514,7 +514,7 @@ Public Class VBGetStatusOnlyForm
     Private Sub TabPage2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage2.Click
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetPrintInPrc.Click
+    Private Sub cmdGetPrintInPrc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetPrintInPrc.Click
         Dim return_code As Integer = 0
         Dim Status As New SimpleStatusBool
 
@@ -634,7 +634,7 @@ Public Class VBGetStatusOnlyForm
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGetDriverVersion.Click
+    Private Sub cmdGetDriverVersion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGetDriverVersion.Click
         Dim pVersion As New System.Text.StringBuilder(1024)
         Dim pcchVersion(0) As Integer
 
@@ -647,7 +647,7 @@ Public Class VBGetStatusOnlyForm
 #End Region
 
 #Region "Form Size"
-    Private Sub cmdSetSheetSize_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetSheetSize.Click
+    Private Sub cmdSetSheetSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetSheetSize.Click
         Dim pWidth(0) As Single
         Dim pLength(0) As Single
 
@@ -701,7 +701,7 @@ Public Class VBGetStatusOnlyForm
 
     End Sub
 
-    Private Sub cmdSetOrientation_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetOrientMode.Click
+    Private Sub cmdSetOrientMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetOrientMode.Click
         Dim lRet As Long
         Clear_Fields()
         If bOrientPortrait.Checked = True Then
