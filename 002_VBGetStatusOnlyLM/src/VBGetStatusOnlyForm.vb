@@ -11,7 +11,7 @@ Public Class VBGetStatusOnlyForm
     ''' continues.
     ''' </summary>
     Private Sub VBGetStatusOnlyForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim BufferSize As Integer = 0
+        Dim return_code As Integer = 0
         Dim pPrinterName As New System.Text.StringBuilder(1024)
         Dim pszPort As New System.Text.StringBuilder(1024)
         Dim pDriverName As New System.Text.StringBuilder(1024)
@@ -29,20 +29,20 @@ Public Class VBGetStatusOnlyForm
         ' In: buffer capacity, matching the 1024-character StringBuilder. Out: length of the data
         ' returned.
         pcchBuffer(0) = 1024
-        BufferSize = paNewGetDefaultPrinter(pPrinterName, pcchBuffer)
+        return_code = paNewGetDefaultPrinter(pPrinterName, pcchBuffer)
         ' A return of 0 means the default printer was found. Only then is SelectedPrinter set.
         ' Otherwise it stays Nothing, and the port, driver version and print buttons pass that on.
-        If BufferSize = 0 Then
+        If return_code = 0 Then
             txtPrinterName.Text = pPrinterName.ToString()
             SelectedPrinter = txtPrinterName.Text()
-            BufferSize = paNewGetPrinterPort(pPrinterName.ToString, pszPort)
-            If BufferSize = 0 Then
+            return_code = paNewGetPrinterPort(pPrinterName.ToString, pszPort)
+            If return_code = 0 Then
                 ' Port and driver names are shown in the status boxes and are wiped by the next
                 ' Clear_Fields.
                 txtRawStatus.Text = pszPort.ToString
             End If
-            BufferSize = paNewGetPrinterDriver(pPrinterName.ToString, pDriverName)
-            If BufferSize = 0 Then
+            return_code = paNewGetPrinterDriver(pPrinterName.ToString, pDriverName)
+            If return_code = 0 Then
                 txtAsciiStatus.Text = pDriverName.ToString
             End If
         Else
@@ -602,7 +602,7 @@ Public Class VBGetStatusOnlyForm
 
     Private Sub cmdSetPrtRegistryKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetPrtRegistryKey.Click
         Clear_Fields()
-        Dim test As Long
+        Dim return_code As Long
         If Not IsNumeric(txtPrinterKeyValue.Text) Then
             txtAsciiStatus.Text = "Value to Set is not a number"
             Exit Sub
@@ -610,10 +610,10 @@ Public Class VBGetStatusOnlyForm
         ' The combo boxes are editable, so the key name sent may be typed text or the "None
         ' Selected" placeholder. A return of 0 is success, and any other value is shown through
         ' FormatReturnCode.
-        test = paSetPrinterKeyByName(cmbPrinterKeyList.Text, txtPrinterKeyValue.Text)
-        If test = 0 Then
+        return_code = paSetPrinterKeyByName(cmbPrinterKeyList.Text, txtPrinterKeyValue.Text)
+        If return_code = 0 Then
             txtAsciiStatus.Text = "Set Printer registry key success"
-        Else : txtAsciiStatus.Text = FormatReturnCode(test)
+        Else : txtAsciiStatus.Text = FormatReturnCode(return_code)
         End If
     End Sub
 
@@ -651,7 +651,7 @@ Public Class VBGetStatusOnlyForm
         Dim pWidth(0) As Single
         Dim pLength(0) As Single
 
-        Dim test As Long
+        Dim return_code As Long
         Clear_Fields()
         Application.DoEvents()
         ' An empty box falls back to 8.0. Non-numeric text throws on conversion, and the
@@ -667,11 +667,11 @@ Public Class VBGetStatusOnlyForm
 
         ' Single-element arrays are passed so the library can write back the size it actually
         ' applied. Those values are shown below whether or not the call succeeded.
-        test = paSetSheetSize(pWidth, pLength)
-        If test = 0 Then
+        return_code = paSetSheetSize(pWidth, pLength)
+        If return_code = 0 Then
             txtAsciiStatus.Text = "Exact form size set"
         Else
-            txtAsciiStatus.Text = FormatReturnCode(test)
+            txtAsciiStatus.Text = FormatReturnCode(return_code)
         End If
 
         txtActualWidth.Text = pWidth(0)
@@ -791,13 +791,13 @@ Public Class VBGetStatusOnlyForm
     ''' show as unknown.
     ''' </summary>
     Private Sub DisplayRFIDStockStatus(ByRef strDisplayData As String, ByVal lDataLength As Long)
-        Dim lFirstStatus As Long
+        Dim lResponseLength As Long
         Dim iValue As Integer
 
         txtReady.Text = ""
         If IsNumeric(Mid(strDisplayData, 5, 3)) And Mid(strDisplayData, 8, 1) = "," Then
-            lFirstStatus = Val(Mid(strDisplayData, 5, 3))
-            If lFirstStatus = 1 Then    'stock status detail requested
+            lResponseLength = Val(Mid(strDisplayData, 5, 3))
+            If lResponseLength = 1 Then    'stock status detail requested
                 iValue = Asc(Mid(strDisplayData, 9, 1)) - ASCII_ZERO
                 Select Case iValue
                     Case 0 : txtReady.Text = "RFID READER NOT DETERMINED"
@@ -815,7 +815,7 @@ Public Class VBGetStatusOnlyForm
     End Sub
 
     Private Sub DisplayRFIDStatus(ByRef strDisplayData As String, ByVal lDataLength As Long)
-        Dim lFirstStatus As Long
+        Dim lResponseLength As Long
         Dim iValue As Integer
 
         txtReady.Text = ""
@@ -826,8 +826,8 @@ Public Class VBGetStatusOnlyForm
             DisplayRFIDStockStatus(strDisplayData, lDataLength)
         Else
             If IsNumeric(Mid(strDisplayData, 5, 3)) And Mid(strDisplayData, 8, 1) = "," Then
-                lFirstStatus = Val(Mid(strDisplayData, 5, 3))
-                If lFirstStatus = 1 Then    'general status returned
+                lResponseLength = Val(Mid(strDisplayData, 5, 3))
+                If lResponseLength = 1 Then    'general status returned
                     iValue = Asc(Mid(strDisplayData, 9, 1)) - ASCII_ZERO
                     Select Case iValue
                         Case 0 : txtReady.Text = "RFID SUCCESS"
@@ -848,7 +848,7 @@ Public Class VBGetStatusOnlyForm
         Dim strRFIDCommand As String
         Dim bCommand() As Byte
 
-        Dim BytesRetried As Integer
+        Dim BytesRetrieved As Integer
         Dim dataBuffer(1024) As Byte
         Dim pcchBuffer(1) As Integer
 
@@ -869,18 +869,18 @@ Public Class VBGetStatusOnlyForm
         ' the count the same. Only the first 1024 bytes of dataBuffer are offered to the library.
         returncode = paLMRFIDPrinter(bCommand, Len(strRFIDCommand), dataBuffer, 1024, pcchBuffer, 500)
         ' The count is read even on failure, so a partial reply can still be shown.
-        BytesRetried = pcchBuffer(0)
+        BytesRetrieved = pcchBuffer(0)
         If returncode = 0 Then
             Dim str As String
-            str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-            DisplayRawAsciiText(str, BytesRetried)
-            DisplayRFIDStatus(str, BytesRetried)
+            str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+            DisplayRawAsciiText(str, BytesRetrieved)
+            DisplayRFIDStatus(str, BytesRetrieved)
         Else
             ' On failure any partial reply is shown raw only and is not decoded into a status.
-            If BytesRetried > 0 Then
+            If BytesRetrieved > 0 Then
                 Dim str As String
-                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                DisplayRawAsciiText(str, BytesRetried)
+                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                DisplayRawAsciiText(str, BytesRetrieved)
             Else
                 txtRawStatus.Text = "Error Returned"
             End If
@@ -891,7 +891,7 @@ Public Class VBGetStatusOnlyForm
         Dim strRFIDCommand As String
         Dim bCommand() As Byte
 
-        Dim BytesRetried As Long
+        Dim BytesRetrieved As Long
         Dim dataBuffer(1024) As Byte
         Dim pcchBuffer(1) As Integer
 
@@ -912,18 +912,18 @@ Public Class VBGetStatusOnlyForm
             bCommand = System.Text.Encoding.ASCII.GetBytes(strRFIDCommand)
 
             returncode = paLMRFIDPrinter(bCommand, Len(strRFIDCommand), dataBuffer, 1024, pcchBuffer, 500)
-            BytesRetried = pcchBuffer(0)
+            BytesRetrieved = pcchBuffer(0)
             If returncode = 0 Then
                 Dim str As String
-                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                DisplayRawAsciiText(str, BytesRetried)
-                DisplayRFIDStatus(str, BytesRetried)
+                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                DisplayRawAsciiText(str, BytesRetrieved)
+                DisplayRFIDStatus(str, BytesRetrieved)
 
             Else
-                If BytesRetried > 0 Then
+                If BytesRetrieved > 0 Then
                     Dim str As String
-                    str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                    DisplayRawAsciiText(str, BytesRetried)
+                    str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                    DisplayRawAsciiText(str, BytesRetrieved)
                 Else
                     txtRawStatus.Text = "Error Returned"
                 End If
@@ -936,7 +936,7 @@ Public Class VBGetStatusOnlyForm
         Dim strRFIDCommand As String
         Dim bCommand() As Byte
 
-        Dim BytesRetried As Long
+        Dim BytesRetrieved As Long
         Dim dataBuffer(1024) As Byte
         Dim pcchBuffer(1) As Integer
 
@@ -956,18 +956,18 @@ Public Class VBGetStatusOnlyForm
             bCommand = System.Text.Encoding.ASCII.GetBytes(strRFIDCommand)
 
             returncode = paLMRFIDPrinter(bCommand, Len(strRFIDCommand), dataBuffer, 1024, pcchBuffer, 500)
-            BytesRetried = pcchBuffer(0)
+            BytesRetrieved = pcchBuffer(0)
             If returncode = 0 Then
                 Dim str As String
-                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                DisplayRawAsciiText(str, BytesRetried)
-                DisplayRFIDStatus(str, BytesRetried)
+                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                DisplayRawAsciiText(str, BytesRetrieved)
+                DisplayRFIDStatus(str, BytesRetrieved)
 
             Else
-                If BytesRetried > 0 Then
+                If BytesRetrieved > 0 Then
                     Dim str As String
-                    str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                    DisplayRawAsciiText(str, BytesRetried)
+                    str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                    DisplayRawAsciiText(str, BytesRetrieved)
                 Else
                     txtRawStatus.Text = "Error Returned"
                 End If
@@ -980,7 +980,7 @@ Public Class VBGetStatusOnlyForm
         Dim strRFIDCommand As String
         Dim bCommand() As Byte
 
-        Dim BytesRetried As Long
+        Dim BytesRetrieved As Long
         Dim dataBuffer(1024) As Byte
         Dim pcchBuffer(1) As Integer
 
@@ -1007,18 +1007,18 @@ Public Class VBGetStatusOnlyForm
             bCommand = System.Text.Encoding.ASCII.GetBytes(strRFIDCommand)
 
             returncode = paLMRFIDPrinter(bCommand, Len(strRFIDCommand), dataBuffer, 1024, pcchBuffer, 500)
-            BytesRetried = pcchBuffer(0)
+            BytesRetrieved = pcchBuffer(0)
             If returncode = 0 Then
                 Dim str As String
-                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                DisplayRawAsciiText(str, BytesRetried)
-                DisplayRFIDStatus(str, BytesRetried)
+                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                DisplayRawAsciiText(str, BytesRetrieved)
+                DisplayRFIDStatus(str, BytesRetrieved)
 
             Else
-                If BytesRetried > 0 Then
+                If BytesRetrieved > 0 Then
                     Dim str As String
-                    str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                    DisplayRawAsciiText(str, BytesRetried)
+                    str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                    DisplayRawAsciiText(str, BytesRetrieved)
                 Else
                     txtRawStatus.Text = "Error Returned"
                 End If
@@ -1031,7 +1031,7 @@ Public Class VBGetStatusOnlyForm
         Dim strRFIDCommand As String
         Dim bCommand() As Byte
 
-        Dim BytesRetried As Integer
+        Dim BytesRetrieved As Integer
         Dim dataBuffer(1024) As Byte
         Dim pcchBuffer(1) As Integer
 
@@ -1048,17 +1048,17 @@ Public Class VBGetStatusOnlyForm
         bCommand = System.Text.Encoding.ASCII.GetBytes(strRFIDCommand)
 
         returncode = paLMRFIDPrinter(bCommand, Len(strRFIDCommand), dataBuffer, 1024, pcchBuffer, 500)
-        BytesRetried = pcchBuffer(0)
+        BytesRetrieved = pcchBuffer(0)
         If returncode = 0 Then
             Dim str As String
-            str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-            DisplayRawAsciiText(str, BytesRetried)
-            DisplayRFIDStatus(str, BytesRetried)
+            str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+            DisplayRawAsciiText(str, BytesRetrieved)
+            DisplayRFIDStatus(str, BytesRetrieved)
         Else
-            If BytesRetried > 0 Then
+            If BytesRetrieved > 0 Then
                 Dim str As String
-                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                DisplayRawAsciiText(str, BytesRetried)
+                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                DisplayRawAsciiText(str, BytesRetrieved)
             Else
                 txtRawStatus.Text = "Error Returned"
             End If
@@ -1069,7 +1069,7 @@ Public Class VBGetStatusOnlyForm
         Dim strRFIDCommand As String
         Dim bCommand() As Byte
 
-        Dim BytesRetried As Integer
+        Dim BytesRetrieved As Integer
         Dim dataBuffer(1024) As Byte
         Dim pcchBuffer(1) As Integer
 
@@ -1086,17 +1086,17 @@ Public Class VBGetStatusOnlyForm
         bCommand = System.Text.Encoding.ASCII.GetBytes(strRFIDCommand)
 
         returncode = paLMRFIDPrinter(bCommand, Len(strRFIDCommand), dataBuffer, 1024, pcchBuffer, 500)
-        BytesRetried = pcchBuffer(0)
+        BytesRetrieved = pcchBuffer(0)
         If returncode = 0 Then
             Dim str As String
-            str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-            DisplayRawAsciiText(str, BytesRetried)
-            DisplayRFIDStatus(str, BytesRetried)
+            str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+            DisplayRawAsciiText(str, BytesRetrieved)
+            DisplayRFIDStatus(str, BytesRetrieved)
         Else
-            If BytesRetried > 0 Then
+            If BytesRetrieved > 0 Then
                 Dim str As String
-                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetried)
-                DisplayRawAsciiText(str, BytesRetried)
+                str = System.Text.Encoding.ASCII.GetString(dataBuffer, 0, BytesRetrieved)
+                DisplayRawAsciiText(str, BytesRetrieved)
             Else
                 txtRawStatus.Text = "Error Returned"
             End If
