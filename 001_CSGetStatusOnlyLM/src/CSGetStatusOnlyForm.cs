@@ -1484,7 +1484,7 @@ protected override void Dispose( bool disposing )
             bool Result;
             StringBuilder PrinterName;
             StringBuilder PortName;
-            StringBuilder StatusCode;
+            StringBuilder DriverName;
             int[] BufferCount;
 
             // Both timeouts default to 20000 ms (20 s). The text box only displays this value;
@@ -1500,7 +1500,7 @@ protected override void Dispose( bool disposing )
 
             PrinterName = new StringBuilder(1024);
             PortName = new StringBuilder(1024);
-            StatusCode = new StringBuilder(1024);
+            DriverName = new StringBuilder(1024);
             BufferCount = new int[1];
             // This is the capacity, in characters, of the StringBuilder passed alongside it. The
             // two must stay equal.
@@ -1520,10 +1520,10 @@ protected override void Dispose( bool disposing )
                 {
                     txtRawStatus.Text = PortName.ToString();
                 }
-                ReturnValue = paUtils.paNewGetPrinterDriver(PrinterName.ToString(), StatusCode);
+                ReturnValue = paUtils.paNewGetPrinterDriver(PrinterName.ToString(), DriverName);
                 if (ReturnValue == 0)
                 {
-                    txtAsciiStatus.Text = StatusCode.ToString();
+                    txtAsciiStatus.Text = DriverName.ToString();
                 }
             }
             else
@@ -1827,7 +1827,7 @@ protected override void Dispose( bool disposing )
         {
             byte[] ProgressString;
             int[] Count;
-            flashProgress RetriedProgressData;
+            flashProgress RetrievedProgressData;
             Encoding ASCII;
             string stringValue;
             ProgressString = new byte[1024];
@@ -1839,9 +1839,9 @@ protected override void Dispose( bool disposing )
             // The whole 1024-byte buffer is decoded, not just Count[0] bytes, so trailing zero
             // characters are included in the string handed to the parser.
             stringValue = ASCII.GetString(ProgressString);
-            RetriedProgressData = new flashProgress();
-            paUtils.paLMParseFlashProgress(stringValue, ref RetriedProgressData);
-            MessageBox.Show(string.Format("{0:x1},{1:x1},{2:x1},{3},{4} ", RetriedProgressData.state, RetriedProgressData.max, RetriedProgressData.current, RetriedProgressData.PassFail, RetriedProgressData.note));
+            RetrievedProgressData = new flashProgress();
+            paUtils.paLMParseFlashProgress(stringValue, ref RetrievedProgressData);
+            MessageBox.Show(string.Format("{0:x1},{1:x1},{2:x1},{3},{4} ", RetrievedProgressData.state, RetrievedProgressData.max, RetrievedProgressData.current, RetrievedProgressData.PassFail, RetrievedProgressData.note));
         }
 
         private void cmdGetDriverVersion_Click(object sender, EventArgs e)
@@ -1905,15 +1905,15 @@ protected override void Dispose( bool disposing )
 
         private void cmdGetLMVersion_Click(object sender, EventArgs e)
         {
-            byte[] DLLVersion = new byte[1024];
+            byte[] LMVersion = new byte[1024];
             int[] Count = new int[1];
 
-            paUtils.paLMGetLMVersion(DLLVersion, 1024, Count);
+            paUtils.paLMGetLMVersion(LMVersion, 1024, Count);
             int i;
             string rValue = "";
 
             for (i = 0; i < Count[0]; i++)
-                rValue = rValue + System.Convert.ToChar(DLLVersion[i]);
+                rValue = rValue + System.Convert.ToChar(LMVersion[i]);
             txtAsciiStatus.Text = rValue;
         }
 
@@ -1968,19 +1968,19 @@ protected override void Dispose( bool disposing )
 
         private void cmdSetRegistryKey_Click(object sender, EventArgs e)
         {
-            StringBuilder Version = new StringBuilder(1024);
+            StringBuilder ResultMessage = new StringBuilder(1024);
             int[] BufferCount = new int[1];
 
             Clear_Fields();
 
-            int DummyInt;
-            if (!int.TryParse(txtKeyValue.Text, out DummyInt))
+            int KeyValue;
+            if (!int.TryParse(txtKeyValue.Text, out KeyValue))
             {
                 txtAsciiStatus.Text = "Value to Set is not a number";
                 return;
             }
-            paUtils.paLMSetRegistryKey(cmbKeyList.Text, DummyInt, Version, 1024, BufferCount);
-            txtAsciiStatus.Text = Version.ToString();
+            paUtils.paLMSetRegistryKey(cmbKeyList.Text, KeyValue, ResultMessage, 1024, BufferCount);
+            txtAsciiStatus.Text = ResultMessage.ToString();
         }
 
         private void cmdSetPrtRegistryKey_Click(object sender, EventArgs e)
@@ -1989,13 +1989,13 @@ protected override void Dispose( bool disposing )
 
             Clear_Fields();
 
-            int DummyInt;
-            if (!int.TryParse(txtPrinterKeyValue.Text, out DummyInt))
+            int KeyValue;
+            if (!int.TryParse(txtPrinterKeyValue.Text, out KeyValue))
             {
                 txtAsciiStatus.Text = "Value to Set is not a number";
                 return;
             }
-            FunctionValue = paUtils.paSetPrinterKeyByName(cmbPrinterKeyList.Text, DummyInt);
+            FunctionValue = paUtils.paSetPrinterKeyByName(cmbPrinterKeyList.Text, KeyValue);
             if (FunctionValue == 0)
                 txtAsciiStatus.Text = "Set Printer registry key success"; else txtAsciiStatus.Text = paFunctions.FormatReturnCode(FunctionValue);
         }
@@ -2070,24 +2070,24 @@ protected override void Dispose( bool disposing )
             int Quantity, FunctionValue;
             // The cutting mode is chosen by passing the bin name text to paSetBinByBinName, so
             // these strings must exactly match the names the driver exposes.
-            string on = "Cut on all pages";
+            string CutString = "Cut on all pages";
 
             if (bCutAll.Checked)
-                on = "Cut on all pages";
+                CutString = "Cut on all pages";
             if (bEvery2nd.Checked)
-                on = "Cut every 2nd page";
+                CutString = "Cut every 2nd page";
             if (bEveryThird.Checked)
-                on = "Cut every 3rd page";
+                CutString = "Cut every 3rd page";
             if (bEvery4th.Checked)
-                on = "Cut every 4th page";
+                CutString = "Cut every 4th page";
             if (bEvery5th.Checked)
-                on = "Cut every 5th page";
+                CutString = "Cut every 5th page";
             if (bCutLast.Checked)
-                on = "Cut on last page only";
+                CutString = "Cut on last page only";
             if (bCutDisable.Checked)
-                on = "Disable cutting";
+                CutString = "Disable cutting";
 
-            FunctionValue = paUtils.paSetBinByBinName(on);
+            FunctionValue = paUtils.paSetBinByBinName(CutString);
             if (FunctionValue == 0)
             {
                 txtAsciiStatus.Text = "Set bin by name passed";
@@ -2105,16 +2105,16 @@ protected override void Dispose( bool disposing )
         private void DisplayRFIDStockStatus(byte[] DisplayData, int DataLength)
         {
             string TempData = System.Text.Encoding.ASCII.GetString(DisplayData, 0, DataLength);
-            int ReponseLength = 0;
+            int ResponseLength = 0;
             txtReady.Text = "";
             // The reply is read as ASCII: characters 4 to 6 are a three-digit response length and
             // character 7 must be a comma. A reply shorter than 8 characters is left undecoded.
-            if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ReponseLength) && TempData.Substring(7, 1) == ",")
+            if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ResponseLength) && TempData.Substring(7, 1) == ",")
             {
-                ReponseLength = int.Parse(TempData.Substring(4, 3));
+                ResponseLength = int.Parse(TempData.Substring(4, 3));
                 // Only a one-character payload is decoded. The status digit sits at byte 8, right
                 // after the comma. Longer payloads leave txtReady empty.
-                if (ReponseLength == 1)
+                if (ResponseLength == 1)
                 {
                     switch (DisplayData[8])
                     {
@@ -2165,12 +2165,12 @@ protected override void Dispose( bool disposing )
             }
 
             string TempData = System.Text.Encoding.ASCII.GetString(DisplayData, 0, DataLength);
-            int ReponseLength = 0;
+            int ResponseLength = 0;
             txtReady.Text = "";
-            if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ReponseLength) && TempData.Substring(7, 1) == ",")
+            if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ResponseLength) && TempData.Substring(7, 1) == ",")
             {
-                ReponseLength = int.Parse(TempData.Substring(4, 3));
-                if (ReponseLength == 1)
+                ResponseLength = int.Parse(TempData.Substring(4, 3));
+                if (ResponseLength == 1)
                 {
                     switch (DisplayData[8])
                     {
