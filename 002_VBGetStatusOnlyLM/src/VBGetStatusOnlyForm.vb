@@ -18,13 +18,13 @@ Public Class VBGetStatusOnlyForm
         Dim pcchBuffer(0) As Integer
 
         'set pipe timeout to 20 seconds
-        If Not paLMSetPipeTimeOut(20000) Then
+        If Not paLMSetPipeTimeOut(DEFAULT_PIPE_TIMEOUT) Then
             MsgBox("Could not set default pipe timeout")
         End If
-        If Not paLMSetStatusTimeOut(20000) Then
+        If Not paLMSetStatusTimeOut(DEFAULT_STATUS_TIMEOUT) Then
             MsgBox("Could not set default status timeout")
         End If
-        txtTimeOut.Text = Convert.ToString(20000)
+        txtTimeOut.Text = Convert.ToString(DEFAULT_STATUS_TIMEOUT)
 
         ' In: buffer capacity, matching the 1024-character StringBuilder. Out: length of the data
         ' returned.
@@ -224,9 +224,9 @@ Public Class VBGetStatusOnlyForm
     End Sub
     Private Sub cmdGetStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGetStatus.Click
         Dim sTemp As String
-        ' The radio buttons share GroupBox1, so at most one is checked. The default of 3 only
-        ' applies if none is. No radio maps to type 5.
-        Dim StatusType As Integer = 3 'ticket count is default
+        ' The radio buttons share GroupBox1, so at most one is checked. The ticket count default
+        ' only applies if none is. No radio maps to PA_STAT_FORMLENGTH.
+        Dim StatusType As Integer = PA_STAT_COUNT 'ticket count is default
         Dim i, return_code As Integer
         Dim pszProgress As String
 
@@ -237,27 +237,27 @@ Public Class VBGetStatusOnlyForm
         Dim pctrl As New ParseStatus
         Clear_Fields()
 
-        If bShort.Checked Then StatusType = 0
-        If bNormal.Checked Then StatusType = 1
-        If bExtended.Checked Then StatusType = 2
-        If bTicketCount.Checked Then StatusType = 3
-        If bPHTemp.Checked Then StatusType = 4
-        If bComplete.Checked Then StatusType = 6
+        If bShort.Checked Then StatusType = PA_STAT_SHORT
+        If bNormal.Checked Then StatusType = PA_STAT_NORMAL
+        If bExtended.Checked Then StatusType = PA_STAT_EXTENDED
+        If bTicketCount.Checked Then StatusType = PA_STAT_COUNT
+        If bPHTemp.Checked Then StatusType = PA_STAT_TEMPERATURE
+        If bComplete.Checked Then StatusType = PA_STAT_COMPLETE
 
         Select Case StatusType
-            Case Is = 0 ' short status
+            Case PA_STAT_SHORT ' short status
                 txtRawStatus.Text = "Short Status Pending ................"
-            Case Is = 1  'normal status
+            Case PA_STAT_NORMAL  'normal status
                 txtRawStatus.Text = "Normal Status Pending ................"
-            Case Is = 2 'extended status
+            Case PA_STAT_EXTENDED 'extended status
                 txtRawStatus.Text = "Extended Status Pending ................"
-            Case Is = 3
+            Case PA_STAT_COUNT
                 txtRawStatus.Text = "Ticket Count Pending ................"
-            Case Is = 4
+            Case PA_STAT_TEMPERATURE
                 txtRawStatus.Text = "Print Head temperature Pending ................"
-            Case Is = 5
+            Case PA_STAT_FORMLENGTH
                 txtRawStatus.Text = "Forms length Pending ................"
-            Case Is = 6
+            Case PA_STAT_COMPLETE
                 txtRawStatus.Text = "Complete Pending ................"
             Case Else
                 txtRawStatus.Text = "Illegal Status request ................"
@@ -423,7 +423,7 @@ Public Class VBGetStatusOnlyForm
     ''' </summary>
     Public Sub cmdGetStatus_General()
         Dim sTemp As String
-        Dim StatusType As Integer = 3 'ticket count is default
+        Dim StatusType As Integer = PA_STAT_COUNT 'ticket count is default
         Dim i, return_code As Integer
         Dim pszProgress As String
 
@@ -432,27 +432,27 @@ Public Class VBGetStatusOnlyForm
         Dim pctrl As New ParseStatus
         Clear_Fields()
 
-        If bShort.Checked Then StatusType = 0
-        If bNormal.Checked Then StatusType = 1
-        If bExtended.Checked Then StatusType = 2
-        If bTicketCount.Checked Then StatusType = 3
-        If bPHTemp.Checked Then StatusType = 4
-        If bComplete.Checked Then StatusType = 6
+        If bShort.Checked Then StatusType = PA_STAT_SHORT
+        If bNormal.Checked Then StatusType = PA_STAT_NORMAL
+        If bExtended.Checked Then StatusType = PA_STAT_EXTENDED
+        If bTicketCount.Checked Then StatusType = PA_STAT_COUNT
+        If bPHTemp.Checked Then StatusType = PA_STAT_TEMPERATURE
+        If bComplete.Checked Then StatusType = PA_STAT_COMPLETE
 
         Select Case StatusType
-            Case Is = 0 ' short status
+            Case PA_STAT_SHORT ' short status
                 txtRawStatus.Text = "Short Status Pending ................"
-            Case Is = 1  'normal status
+            Case PA_STAT_NORMAL  'normal status
                 txtRawStatus.Text = "Normal Status Pending ................"
-            Case Is = 2 'extended status
+            Case PA_STAT_EXTENDED 'extended status
                 txtRawStatus.Text = "Extended Status Pending ................"
-            Case Is = 3
+            Case PA_STAT_COUNT
                 txtRawStatus.Text = "Ticket Count Pending ................"
-            Case Is = 4
+            Case PA_STAT_TEMPERATURE
                 txtRawStatus.Text = "Print Head temperature Pending ................"
-            Case Is = 5
+            Case PA_STAT_FORMLENGTH
                 txtRawStatus.Text = "Forms length Pending ................"
-            Case Is = 6
+            Case PA_STAT_COMPLETE
                 txtRawStatus.Text = "Complete Pending ................"
             Case Else
                 txtRawStatus.Text = "Illegal Status request ................"
@@ -724,15 +724,15 @@ Public Class VBGetStatusOnlyForm
         Dim print As New paPrinter
         ' The chosen text is sent as the bin name itself, so changing a wording changes the bin
         ' requested. "Cut on all pages" is used when no radio is checked.
-        cutString = "Cut on all pages"
+        cutString = PA_CUT_ALL
 
-        If bCutAll.Checked Then cutString = "Cut on all pages"
-        If bEvery2nd.Checked Then cutString = "Cut every 2nd page"
-        If bEveryThird.Checked Then cutString = "Cut every 3rd page"
-        If bEvery4th.Checked Then cutString = "Cut every 4th page"
-        If bEvery5th.Checked Then cutString = "Cut every 5th page"
-        If bCutLast.Checked Then cutString = "Cut on last page only"
-        If bCutDisable.Checked Then cutString = "Disable cutting"
+        If bCutAll.Checked Then cutString = PA_CUT_ALL
+        If bEvery2nd.Checked Then cutString = PA_CUT_2ND
+        If bEveryThird.Checked Then cutString = PA_CUT_3RD
+        If bEvery4th.Checked Then cutString = PA_CUT_4TH
+        If bEvery5th.Checked Then cutString = PA_CUT_5TH
+        If bCutLast.Checked Then cutString = PA_CUT_LAST
+        If bCutDisable.Checked Then cutString = PA_NO_CUT
         Dim lRet As Long
         Dim iRet As Integer
         lRet = paSetBinByBinName(cutString)
@@ -1107,7 +1107,7 @@ Public Class VBGetStatusOnlyForm
 
     ''' <summary>
     ''' Uses the text in txtNewPrinter directly, so it works without Set New Printer. The status
-    ''' type is fixed at 6, the same as Complete in the status selector.
+    ''' type is fixed at PA_STAT_COMPLETE, the same as Complete in the status selector.
     ''' </summary>
     Private Sub btnPtrGetCompleteStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPtrGetCompleteStatus.Click
         Dim sTemp As String
@@ -1123,7 +1123,7 @@ Public Class VBGetStatusOnlyForm
         txtRawStatus.Text = "Complete Pending ................"
 
         Application.DoEvents()
-        return_code = paLMPtrGetStatus(txtNewPrinter.Text, 6, pRetBuff, 1024, pcchBuff)
+        return_code = paLMPtrGetStatus(txtNewPrinter.Text, PA_STAT_COMPLETE, pRetBuff, 1024, pcchBuff)
         If return_code = 0 Then
             sTemp = ""
             For i = 0 To pcchBuff(0) - 1
