@@ -1365,7 +1365,7 @@ protected override void Dispose( bool disposing )
 
         public void GetStatusGeneral()
         {
-            int StatusType = 0;
+            int StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_SHORT;
             int Result, Count;
             string Temp;
             string Temp2;
@@ -1374,48 +1374,48 @@ protected override void Dispose( bool disposing )
 
             Clear_Fields();
 
-            StatusType = 0;
+            StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_SHORT;
             int ActualLength;
 
             ParseStatus StatusStructure;
 
             if (bShort.Checked)
-                StatusType = 0;
+                StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_SHORT;
             if (bNormal.Checked)
-                StatusType = 1;
+                StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_NORMAL;
             if (bExtended.Checked)
-                StatusType = 2;
+                StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_EXTENDED;
             if (bTicketCount.Checked)
-                StatusType = 3;
+                StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_COUNT;
             if (bPHTemp.Checked)
-                StatusType = 4;
+                StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_TEMPERATURE;
             // Type 5 (forms length) has no radio button, so its case below can only be reached if
             // one is added. The last checked button wins, but the buttons in a group are mutually
             // exclusive anyway.
             if (bComplete.Checked)
-                StatusType = 6;
+                StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_COMPLETE;
 
             switch (StatusType)
             {
-                case 0:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_SHORT:
                     txtRawStatus.Text = "Short Status Pending ................";
                     break;
-                case 1:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_NORMAL:
                     txtRawStatus.Text = "Normal Status Pending ................";
                     break;
-                case 2:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_EXTENDED:
                     txtRawStatus.Text = "Extended Status Pending ................";
                     break;
-                case 3:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_COUNT:
                     txtRawStatus.Text = "Ticket Count Pending ................";
                     break;
-                case 4:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_TEMPERATURE:
                     txtRawStatus.Text = "Print Head temperature Pending ................";
                     break;
-                case 5:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_FORMLENGTH:
                     txtRawStatus.Text = "Forms length Pending ................";
                     break;
-                case 6:
+                case VBGetStatusOnlyLM.VBMisc.PA_STAT_COMPLETE:
                     txtRawStatus.Text = "Complete Pending ................";
                     break;
                 default:
@@ -1489,14 +1489,14 @@ protected override void Dispose( bool disposing )
 
             // Both timeouts default to 20000 ms (20 s). The text box only displays this value;
             // nothing here reads it back.
-            Result = paUtils.paLMSetPipeTimeOut(20000);
+            Result = paUtils.paLMSetPipeTimeOut(VBGetStatusOnlyLM.VBMisc.DEFAULT_PIPE_TIMEOUT);
             if (!Result)
                 MessageBox.Show("Could not set default pipe timeout");
-            Result = paUtils.paLMSetStatusTimeOut(20000);
+            Result = paUtils.paLMSetStatusTimeOut(VBGetStatusOnlyLM.VBMisc.DEFAULT_STATUS_TIMEOUT);
             if (!Result)
                 MessageBox.Show("Could not set default status timeout");
 
-            txtTimeOut.Text = System.Convert.ToString(20000);
+            txtTimeOut.Text = System.Convert.ToString(VBGetStatusOnlyLM.VBMisc.DEFAULT_STATUS_TIMEOUT);
 
             PrinterName = new StringBuilder(1024);
             PortName = new StringBuilder(1024);
@@ -2043,11 +2043,10 @@ protected override void Dispose( bool disposing )
 
             Clear_Fields();
 
-            // Orientation code 1 means portrait and 2 means landscape.
             if (bOrientPortrait.Checked)
-                FunctionValue = paUtils.paSetOrientation(1);
+                FunctionValue = paUtils.paSetOrientation(VBGetStatusOnlyLM.VBMisc.DMORIENT_PORTRAIT);
             else
-                FunctionValue = paUtils.paSetOrientation(2);
+                FunctionValue = paUtils.paSetOrientation(VBGetStatusOnlyLM.VBMisc.DMORIENT_LANDSCAPE);
 
             if (FunctionValue == 0)
                 txtAsciiStatus.Text = "Set Orientation Passed"; else txtAsciiStatus.Text = paFunctions.FormatReturnCode(FunctionValue);
@@ -2070,22 +2069,22 @@ protected override void Dispose( bool disposing )
             int Quantity, FunctionValue;
             // The cutting mode is chosen by passing the bin name text to paSetBinByBinName, so
             // these strings must exactly match the names the driver exposes.
-            string CutString = "Cut on all pages";
+            string CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_ALL;
 
             if (bCutAll.Checked)
-                CutString = "Cut on all pages";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_ALL;
             if (bEvery2nd.Checked)
-                CutString = "Cut every 2nd page";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_2ND;
             if (bEveryThird.Checked)
-                CutString = "Cut every 3rd page";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_3RD;
             if (bEvery4th.Checked)
-                CutString = "Cut every 4th page";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_4TH;
             if (bEvery5th.Checked)
-                CutString = "Cut every 5th page";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_5TH;
             if (bCutLast.Checked)
-                CutString = "Cut on last page only";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_CUT_LAST;
             if (bCutDisable.Checked)
-                CutString = "Disable cutting";
+                CutString = VBGetStatusOnlyLM.VBMisc.PA_NO_CUT;
 
             FunctionValue = paUtils.paSetBinByBinName(CutString);
             if (FunctionValue == 0)
@@ -2418,9 +2417,9 @@ protected override void Dispose( bool disposing )
 
             Application.DoEvents();
 
-            // Status type 6 is the Complete status, the same as the Complete radio button uses in
+            // PA_STAT_COMPLETE is the Complete status, the same as the Complete radio button uses in
             // GetStatusGeneral.
-            Result = paUtils.paLMPtrGetStatus(txtNewPrinter.Text,6, Data, 1024, DataLength);
+            Result = paUtils.paLMPtrGetStatus(txtNewPrinter.Text,VBGetStatusOnlyLM.VBMisc.PA_STAT_COMPLETE, Data, 1024, DataLength);
 
             ActualLength = DataLength[0];
             if (Result == 0)
