@@ -1374,7 +1374,6 @@ protected override void Dispose( bool disposing )
 
             Clear_Fields();
 
-            StatusType = VBGetStatusOnlyLM.VBMisc.PA_STAT_SHORT;
             int ActualLength;
 
             ParseStatus StatusStructure;
@@ -1938,13 +1937,7 @@ protected override void Dispose( bool disposing )
             // ticks queue up. Convert.ToInt32 throws if the count box was edited to non-numeric
             // text.
             GetStatusGeneral();
-            string DummyString;
-            int DummyInt;
-            DummyString = txtTimedCount.Text;
-            DummyInt = System.Convert.ToInt32(DummyString);
-            DummyInt = DummyInt + 1;
-            DummyString = DummyInt.ToString();
-            txtTimedCount.Text = DummyString;
+            txtTimedCount.Text = (System.Convert.ToInt32(txtTimedCount.Text) + 1).ToString();
         }
 
         private void cmsSetNewPrinter_Click(object sender, EventArgs e)
@@ -2110,16 +2103,13 @@ protected override void Dispose( bool disposing )
             // character 7 must be a comma. A reply shorter than 8 characters is left undecoded.
             if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ResponseLength) && TempData.Substring(7, 1) == ",")
             {
-                ResponseLength = int.Parse(TempData.Substring(4, 3));
                 // Only a one-character payload is decoded. The status digit sits at byte 8, right
                 // after the comma. Longer payloads leave txtReady empty.
                 if (ResponseLength == 1)
                 {
                     switch (DisplayData[8])
                     {
-                        // 0x30 is the character '0'. It is written as a number here, while the
-                        // other cases use character literals for the same digit range.
-                        case 0x30:
+                        case (byte)'0':
                             txtReady.Text = "RFID READER NOT DETERMINED";
                             break;
                         case (byte)'1':
@@ -2168,12 +2158,11 @@ protected override void Dispose( bool disposing )
             txtReady.Text = "";
             if (DataLength >= 8 && int.TryParse(TempData.Substring(4, 3), out ResponseLength) && TempData.Substring(7, 1) == ",")
             {
-                ResponseLength = int.Parse(TempData.Substring(4, 3));
                 if (ResponseLength == 1)
                 {
                     switch (DisplayData[8])
                     {
-                        case 0x30:
+                        case (byte)'0':
                             txtReady.Text = "RFID SUCCESS";
                             break;
                         case (byte)'1':
@@ -2207,9 +2196,6 @@ protected override void Dispose( bool disposing )
             string Data = "";
             string DataString = "";
             int DataCount = 0;
-            Data = "";
-            DataString = "";
-            DataCount = 0;
 
             // This matches the dump loop used for status replies. Bytes are read only up to
             // DataLength, which must not exceed the buffer size.
