@@ -681,9 +681,7 @@ Public Class VBGetStatusOnlyForm
 
     Private Sub cmdSetFormSizePrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetFormSizePrint.Click
         Dim print As New paPrinter
-        Dim iRet As Integer
-        iRet = 1
-        print.print("Test Set Form Size", iRet, SelectedPrinter)
+        print.print("Test Set Form Size", 1, SelectedPrinter)
     End Sub
 
 #End Region
@@ -691,12 +689,10 @@ Public Class VBGetStatusOnlyForm
 #Region "Orientation"
     Private Sub cmdOrientPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOrientPrint.Click
         Dim print As New paPrinter
-        Dim iRet As Integer
-        iRet = 1
 
         If bOrientPortrait.Checked = True Then
-            print.print("Portrait mode", iRet, SelectedPrinter)
-        Else : print.print("Landscape Mode", iRet, SelectedPrinter)
+            print.print("Portrait mode", 1, SelectedPrinter)
+        Else : print.print("Landscape Mode", 1, SelectedPrinter)
         End If
 
     End Sub
@@ -734,13 +730,11 @@ Public Class VBGetStatusOnlyForm
         If bCutLast.Checked Then cutString = PA_CUT_LAST
         If bCutDisable.Checked Then cutString = PA_NO_CUT
         Dim lRet As Long
-        Dim iRet As Integer
         lRet = paSetBinByBinName(cutString)
         ' The test page is printed only after the bin was set successfully.
         If lRet = 0L Then
             txtAsciiStatus.Text = "Set bin by name passed"
-            iRet = 3
-            print.print("Cut Packeting Test", iRet, SelectedPrinter)
+            print.print("Cut Packeting Test", 3, SelectedPrinter)
         Else : txtAsciiStatus.Text = FormatReturnCode(lRet)
         End If
 
