@@ -2485,7 +2485,7 @@ protected override void Dispose( bool disposing )
             {
                 // If this font family is not installed, GDI+ substitutes a default font rather
                 // than failing.
-                using (Font TextFont = new Font("Microsoft San Serif", 20))
+                using (Font TextFont = new Font("Microsoft Sans Serif", 20))
                 using (Font RegularFont = new Font(TextFont, FontStyle.Regular))
                     args.Graphics.DrawString(TextToBePrinted, RegularFont, Brushes.Black, 50, 50);
 

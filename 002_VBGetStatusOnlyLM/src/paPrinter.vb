@@ -36,7 +36,7 @@ Public Class paPrinter
     ' The PrintPageHandler method prints the next page.
     Private Sub PrintPageHandler(ByVal sender As Object, _
         ByVal args As System.Drawing.Printing.PrintPageEventArgs)
-        Using printFont As Font = New Font("Microsoft San Serif", 20), regularFont As New Font(printFont, FontStyle.Regular)
+        Using printFont As Font = New Font("Microsoft Sans Serif", 20), regularFont As New Font(printFont, FontStyle.Regular)
             ' Draw the string that needs printing.
             args.Graphics.DrawString(TextToBePrinted, regularFont, Brushes.Black, 50, 50)
         End Using
